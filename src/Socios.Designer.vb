@@ -208,7 +208,7 @@ Partial Class Socios
         'Button17
         '
         Me.Button17.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me.Button17.Location = New System.Drawing.Point(667, 12)
+        Me.Button17.Location = New System.Drawing.Point(1016, 11)
         Me.Button17.Name = "Button17"
         Me.Button17.Size = New System.Drawing.Size(222, 20)
         Me.Button17.TabIndex = 62

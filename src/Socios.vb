@@ -237,6 +237,11 @@ Public Class Socios
         Baja.WindowState = FormWindowState.Normal
     End Sub
 
+    Private Sub Button17_Click(sender As Object, e As EventArgs) Handles Button17.Click
+        barras.Show()
+        barras.WindowState = FormWindowState.Normal
+    End Sub
+
     Private Sub FICHAPERS_Click(sender As Object, e As EventArgs) Handles FICHAPERS.Click
         If IDSOCMOD1.Text <> "" Then
             Ficha.Label2.Text = IDSOCMOD1.Text

@@ -18,12 +18,12 @@ Public Class barras
         End Try
 
         Try
-            Dim MyPath As String = IO.Path.Combine(Application.StartupPath & "\Codigos unicos")
+            Dim MyPath As String = IO.Path.Combine(Application.StartupPath, "Codigos unicos")
             If Not IO.Directory.Exists(MyPath) Then
                 IO.Directory.CreateDirectory(MyPath)
             End If
             ' Files are named by member name, so members sharing a name overwrite each other.
-            PictureBox1.Image.Save(Application.StartupPath & "\Codigos unicos\" & SOC.Text & ".jpeg", System.Drawing.Imaging.ImageFormat.Jpeg)
+            PictureBox1.Image.Save(IO.Path.Combine(MyPath, SOC.Text & ".jpeg"), System.Drawing.Imaging.ImageFormat.Jpeg)
         Catch ED As Exception
             MessageBox.Show(ED.Message)
         End Try
@@ -58,11 +58,11 @@ Public Class barras
                     End Try
 
                     Try
-                        Dim MyPath As String = IO.Path.Combine(Application.StartupPath & "\codigos\")
+                        Dim MyPath As String = IO.Path.Combine(Application.StartupPath, "codigos")
                         If Not IO.Directory.Exists(MyPath) Then
                             IO.Directory.CreateDirectory(MyPath)
                         End If
-                        PictureBox1.Image.Save(Application.StartupPath & "\codigos\" & SOC.Text & ".jpeg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                        PictureBox1.Image.Save(IO.Path.Combine(MyPath, SOC.Text & ".jpeg"), System.Drawing.Imaging.ImageFormat.Jpeg)
                     Catch ED As Exception
                         MsgBox(ED.Message)
                     End Try

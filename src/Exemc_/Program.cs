@@ -777,7 +777,7 @@ namespace Exemc_
                                     {
                                         case ConsoleKey.Enter:
                                             Console.Clear();
-                                            viktotina.CreateQuiz(AppDomain.CurrentDomain.BaseDirectory + "\\" + viktorinaslist[viktorinaslistindex] + ".txt");
+                                            viktotina.CreateQuiz(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, viktorinaslist[viktorinaslistindex] + ".txt"));
                                             return;
                                         case ConsoleKey.DownArrow:
                                             if (viktorinaslistindex < viktorinaslist.Length - 1) viktorinaslistindex++;
@@ -803,7 +803,7 @@ namespace Exemc_
                                     {
                                         case ConsoleKey.Enter:
                                             Console.Clear();
-                                            viktotina.EditQuiz(AppDomain.CurrentDomain.BaseDirectory + "\\" + EdViktorinaslist[EdViktorinaslistindex] + ".txt");
+                                            viktotina.EditQuiz(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, EdViktorinaslist[EdViktorinaslistindex] + ".txt"));
                                             return;
                                         case ConsoleKey.DownArrow:
                                             if (EdViktorinaslistindex < EdViktorinaslist.Length - 1) EdViktorinaslistindex++;
