@@ -30,6 +30,14 @@ Public MustInherit Class Prueba
         End Get
     End Property
 
+    ' The main window, open, with its first member picked by double-click.
+    Friend Function SocioElegido() As GYM.Socios
+        Dim s = Forms.Socios
+        s.Show()
+        DobleClick(s.DATASOCIOS, 0)
+        Return s
+    End Function
+
     ' Raises a control's event as a user's action does, through its protected On... method.
     Protected Shared Sub Disparar(control As Object, evento As String, args As EventArgs)
         control.GetType().GetMethod("On" & evento, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, {args.GetType()}, Nothing).Invoke(control, {args})

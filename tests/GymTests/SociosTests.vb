@@ -70,9 +70,7 @@ Public Class SociosTests
     <Fact>
     Public Sub LasFlechasDelAnioPintanLosMesesDeEseAnio()
         ingresarpago(1, 1, 1, 500, #3/5/2024#)
-        Dim s = Forms.Socios
-        s.Show()
-        DobleClick(s.DATASOCIOS, 0)
+        Dim s = SocioElegido()
         s.Label11.Text = "2025"
         Disparar(s.Label12, "Click", EventArgs.Empty)
         Assert.Equal(Color.Green, s.M3.BackColor)
@@ -87,9 +85,7 @@ Public Class SociosTests
 
     <Fact>
     Public Sub ModificaElNombreDelSocioElegido()
-        Dim s = Forms.Socios
-        s.Show()
-        DobleClick(s.DATASOCIOS, 0)
+        Dim s = SocioElegido()
         s.NOMSOC1.Text = "nuevo nombre"
         s.BOTMOD1.PerformClick()
         Assert.Equal("NUEVO NOMBRE", buscarnombres(1))
@@ -99,9 +95,7 @@ Public Class SociosTests
     <Fact>
     Public Sub DarDeBajaSacaAlSocioDeLaLista()
         ingresarsocio(2, "ANA")
-        Dim s = Forms.Socios
-        s.Show()
-        DobleClick(s.DATASOCIOS, 0)
+        Dim s = SocioElegido()
         s.BOTBAJA1.PerformClick()
         Assert.Equal({"ANA"}, s.DATASOCIOS.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(13).Value))
         Assert.Equal("DESACTIVO", buscar("1", "DESACTIVO").Rows(0)("Estado"))
@@ -109,9 +103,7 @@ Public Class SociosTests
 
     <Fact>
     Public Sub IngresaUnPagoConSuCuotaImporteYFecha()
-        Dim s = Forms.Socios
-        s.Show()
-        DobleClick(s.DATASOCIOS, 0)
+        Dim s = SocioElegido()
         s.MONTO.Text = "1500"
         s.FECHAPAGO.Value = #3/5/2024#
         s.BOTAGREPRODUC.PerformClick()
@@ -127,9 +119,7 @@ Public Class SociosTests
 
     <Fact>
     Public Sub UnPagoSinImporteNoSeIngresa()
-        Dim s = Forms.Socios
-        s.Show()
-        DobleClick(s.DATASOCIOS, 0)
+        Dim s = SocioElegido()
         Assert.Equal({"Ingrese los datos en los campos requeridos"}, Mensajes(Sub() s.BOTAGREPRODUC.PerformClick()))
         Assert.Equal(0, buscarpag().Rows.Count)
     End Sub
@@ -138,9 +128,7 @@ Public Class SociosTests
     Public Sub EliminaElPagoElegidoYRecalculaElProximoNumero()
         ingresarpago(1, 1, 1, 500, #3/5/2024#)
         ingresarpago(2, 1, 2, 600, #4/5/2024#)
-        Dim s = Forms.Socios
-        s.Show()
-        DobleClick(s.DATASOCIOS, 0)
+        Dim s = SocioElegido()
         DobleClick(s.DATAPAGOS, 0)
         s.SUPRIMPRODUC.PerformClick()
         Assert.Equal({1}, buscarpag().Rows.Cast(Of DataRow).Select(Function(r) CInt(r("ID_Pagos"))))

@@ -26,9 +26,7 @@ Public Class VentanasTests
 
     <Fact>
     Public Sub FichaAgregaModificaYEliminaTests()
-        Dim s = Forms.Socios
-        s.Show()
-        DobleClick(s.DATASOCIOS, 0)
+        Dim s = SocioElegido()
         s.FICHAPERS.PerformClick()
         Dim f = Forms.Ficha
         Assert.Equal("SOCIO DE PRUEBA", f.TextBox2.Text)
