@@ -1,8 +1,8 @@
 ' Stand-in for the OLE DB classes of System.Data.OleDb that Module1 uses: Mono has no OLE DB and the
 ' Jet engine can't be had here. It hands the work on to SQLite (Mono.Data.Sqlite, part of Mono), and
-' does with Module1's SQL what Jet does: parameters bind by position, "delete t from t" deletes, LIKE
-' ignores case and matches a date as its short date text. It stands outside any namespace, so that
-' Module1's unqualified names bind to it before its Imports.
+' does with Module1's SQL what Jet does: parameters bind by position, "delete t from t" deletes, = and
+' LIKE ignore case and LIKE matches a date as its short date text. It stands outside any namespace, so
+' that Module1's unqualified names bind to it before its Imports.
 Imports System.Globalization
 Imports System.Text.RegularExpressions
 Imports Mono.Data.Sqlite
@@ -14,6 +14,7 @@ Public Class OleDbConnection
 
     Shared Sub New()
         SqliteFunction.RegisterFunction(GetType(JetLike))
+        SqliteFunction.RegisterFunction(GetType(JetNoCase))
     End Sub
 
     Public Sub Open()
@@ -139,5 +140,16 @@ Public Class JetLike
         If Date.TryParseExact(valor, "yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture, DateTimeStyles.None, fecha) Then valor = CStr(fecha)
         Dim patron As String = Regex.Escape(CStr(args(0))).Replace("%", ".*").Replace("_", ".")
         Return If(Regex.IsMatch(valor, "^" & patron & "$", RegexOptions.IgnoreCase Or RegexOptions.Singleline), 1, 0)
+    End Function
+End Class
+
+' Jet's = on text: case is ignored for every letter, not only A to Z as in SQLite's own NOCASE, which
+' this replaces for the columns that schema.sql marks with it.
+<SqliteFunction(Name:="NOCASE", FuncType:=FunctionType.Collation)>
+Public Class JetNoCase
+    Inherits SqliteFunction
+
+    Public Overrides Function Compare(ByVal param1 As String, ByVal param2 As String) As Integer
+        Return String.Compare(param1, param2, CultureInfo.CurrentCulture, CompareOptions.IgnoreCase)
     End Function
 End Class

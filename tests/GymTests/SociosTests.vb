@@ -43,13 +43,14 @@ Public Class SociosTests
 
     <Fact>
     Public Sub UnNombreVacioOYaCargadoNoIngresaANadie()
+        ingresarsocio(2, "MUÑOZ")
         Dim s = Forms.Socios
         s.Show()
-        s.NOMSOC1.Text = "Socio De Prueba"
+        s.NOMSOC1.Text = "Muñoz"
         Assert.Equal({"El socio ya esta cargado"}, Mensajes(Sub() s.BOTINGRE1.PerformClick()))
         s.NOMSOC1.Text = ""
         Assert.Equal({"Ingrese los datos en los campos requeridos"}, Mensajes(Sub() s.BOTINGRE1.PerformClick()))
-        Assert.Equal(1, buscartodos().Rows.Count)
+        Assert.Equal(2, buscartodos().Rows.Count)
     End Sub
 
     <Fact>
