@@ -2,7 +2,7 @@ Imports ZXing
 Namespace GYM
 Public Class barras
     Private Sub barras_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        DataGridView1.DataSource = buscar("", "")
+        DataGridView1.DataSource = buscartodos()
     End Sub
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim writer As New BarcodeWriter

@@ -96,6 +96,7 @@ Public Class VentanasTests
         s.Show()
         s.Button17.PerformClick()
         Dim b = Forms.barras
+        Assert.Equal({"1 SOCIO DE PRUEBA", "3 JUAN"}, b.DataGridView1.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells("ID").Value & " " & r.Cells("Socio").Value))
         b.IDS.Text = "42" : b.SOC.Text = "PEDRO"
         b.Button1.PerformClick()
         b.Button2.PerformClick()
