@@ -2,6 +2,7 @@ using System;
 using System.Collections.Generic;
 using System.IO;
 using System.Linq;
+using System.Security.Cryptography;
 
 namespace Exemc_
 {
@@ -33,6 +34,7 @@ namespace Exemc_
                             else
                             {
                                 Console.WriteLine("Неверный логин или пароль!");
+                                Console.ReadLine();
                             }
                             break;
                         case 1:
@@ -231,6 +233,12 @@ namespace Exemc_
             {
                 Console.WriteLine("Введите логин: ");
                 string Log = Console.ReadLine();
+                if (File.ReadAllLines(lpath).Contains(Log))
+                {
+                    Console.WriteLine("Такой логин уже существует!");
+                    Console.ReadLine();
+                    return;
+                }
                 Console.WriteLine("Введите пароль: ");
                 string Password = Console.ReadLine();
                 Console.WriteLine("Введите дату рождения: ");
@@ -241,13 +249,14 @@ namespace Exemc_
                 }
                 using (StreamWriter writer = new StreamWriter(passpath, true))
                 {
-                    writer.WriteLine(Password);
+                    writer.WriteLine(HashPassword(Password));
                 }
                 using (StreamWriter writer = new StreamWriter(datepath, true))
                 {
                     writer.WriteLine(Date);
                 }
                 Console.WriteLine("Регистрация завершена!");
+                Console.ReadLine();
             }
             public bool CheckLogin(out int userIndex)
             {
@@ -260,7 +269,7 @@ namespace Exemc_
 
                 for (int i = 0; i < logins.Length; i++)
                 {
-                    if (logins[i] == inputLog && passwords[i] == inputPassword)
+                    if (logins[i] == inputLog && CheckPassword(inputPassword, passwords[i]))
                     {
                         userIndex = i;
                         return true;
@@ -318,7 +327,7 @@ namespace Exemc_
 
                 string[] passwords = File.ReadAllLines(passpath);
 
-                passwords[userIndex] = newPassword;
+                passwords[userIndex] = HashPassword(newPassword);
 
                 File.WriteAllLines(passpath, passwords);
                 Console.WriteLine("Пароль успешно изменен!");
@@ -337,6 +346,19 @@ namespace Exemc_
                 File.WriteAllLines(datepath, dates);
                 Console.WriteLine("Дата успешно изменена!");
                 Console.ReadLine();
+            }
+
+            // A password is kept as "salt:hash" in Base64 (PBKDF2 with SHA-256), never as typed.
+            private static string HashPassword(string password, string salt = null)
+            {
+                byte[] saltBytes = salt == null ? RandomNumberGenerator.GetBytes(16) : Convert.FromBase64String(salt);
+                byte[] hash = Rfc2898DeriveBytes.Pbkdf2(password, saltBytes, 600000, HashAlgorithmName.SHA256, 32);
+                return Convert.ToBase64String(saltBytes) + ":" + Convert.ToBase64String(hash);
+            }
+
+            private static bool CheckPassword(string password, string stored)
+            {
+                return stored.Contains(':') && stored == HashPassword(password, stored.Split(':')[0]);
             }
         }
         public class Question
@@ -401,8 +423,13 @@ namespace Exemc_
                         options.Add(option);
                     }
 
-                    Console.WriteLine("Введите номер правильного ответа (1-4):");
-                    correctIndex = int.Parse(Console.ReadLine()) - 1;
+                    string answer;
+                    do
+                    {
+                        Console.WriteLine("Введите номер правильного ответа (1-4):");
+                        answer = Console.ReadLine();
+                    } while (answer != null && !int.TryParse(answer, out correctIndex));
+                    correctIndex--;
 
                     if (questionText != null && options.Count > 0)
                     {
@@ -443,7 +470,7 @@ namespace Exemc_
                         break;
                     }
 
-                    int questionIndex = int.Parse(questionNumber) - 1;
+                    int questionIndex = int.TryParse(questionNumber, out int number) ? number - 1 : -1;
                     if (questionIndex < 0 || questionIndex >= Questions.Count)
                     {
                         Console.WriteLine("Некорректный номер вопроса.");
@@ -469,8 +496,8 @@ namespace Exemc_
                     Console.WriteLine($"Текущий номер правильного ответа: {questionToEdit.CorrectIndex + 1}");
                     Console.WriteLine("Введите новый номер правильного ответа (или оставьте пустым для сохранения текущего):");
                     string newCorrectIndex = Console.ReadLine();
-                    if (!string.IsNullOrEmpty(newCorrectIndex))
-                        questionToEdit.CorrectIndex = int.Parse(newCorrectIndex) - 1;
+                    if (int.TryParse(newCorrectIndex, out int newIndex))
+                        questionToEdit.CorrectIndex = newIndex - 1;
                 }
 
                 SaveQuiz(filepath);
@@ -484,7 +511,8 @@ namespace Exemc_
 
                 foreach (var line in lines)
                 {
-                    if (line.Contains(")"))
+                    // An option is written by SaveQuiz as "N) text", with " +" after the correct one.
+                    if (line.Length > 1 && char.IsDigit(line[0]) && line[1] == ')')
                     {
                         if (line.EndsWith("+"))
                         {
@@ -504,6 +532,7 @@ namespace Exemc_
                         }
                         lastQuestion = line;
                         lastOptions = new List<string>();
+                        lastCorrectIndex = -1;
                     }
                 }
 

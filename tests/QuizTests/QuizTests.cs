@@ -40,10 +40,11 @@ public class QuizTests
     [Fact]
     public void RegisterStoresLoginPasswordAndDateOnTheSameLine()
     {
-        Register("ivan", "p1", "01.01.2000");
-        Register("petr", "p2", "02.02.2002");
+        Register("ivan", "пароль1", "01.01.2000");
+        Register("petr", "пароль2", "02.02.2002");
         Assert.Equal(new[] { "ivan", "petr" }, File.ReadAllLines(Program.Login.lpath));
-        Assert.Equal(new[] { "p1", "p2" }, File.ReadAllLines(Program.Login.passpath));
+        Assert.Equal(2, File.ReadAllLines(Program.Login.passpath).Length);
+        Assert.DoesNotContain("пароль", File.ReadAllText(Program.Login.passpath));
         Assert.Equal(new[] { "01.01.2000", "02.02.2002" }, File.ReadAllLines(Program.Login.datepath));
     }
 
@@ -68,7 +69,7 @@ public class QuizTests
     [Fact]
     public void PlayCountsTheRightAnswersAndSavesTheScore()
     {
-        File.WriteAllLines(Program.Login.history, new[] { "Столица России?", "1) Киев", "2) Москва +", "Сколько лап у кошки?", "1) 4 +", "2) 3" });
+        File.WriteAllLines(Program.Login.history, new[] { "Столица России (город)?", "1) Киев", "2) Москва +", "Сколько лап у кошки?", "1) 4 +", "2) 3" });
         var quiz = new Program.Viktorina();
         quiz.LoadQuiz(Program.Login.history);
         Assert.Contains("1 из 2", Run("2\n2\n\n", () => quiz.Start("Иван")));
@@ -110,14 +111,18 @@ public class QuizTests
         Register("petr", "p2", "02.02.2002");
         Run("new\n\n", () => new Program.Login().ChangePassword(1));
         Run("03.03.2003\n\n", () => new Program.Login().ChangeDate(0));
-        Assert.Equal(new[] { "p1", "new" }, File.ReadAllLines(Program.Login.passpath));
+        int index = -1;
+        Run("petr\nnew\n", () => Assert.True(new Program.Login().CheckLogin(out index)));
+        Assert.Equal(1, index);
+        Run("ivan\np1\n", () => Assert.True(new Program.Login().CheckLogin(out index)));
+        Assert.DoesNotContain("new", File.ReadAllLines(Program.Login.passpath));
         Assert.Equal(new[] { "03.03.2003", "02.02.2002" }, File.ReadAllLines(Program.Login.datepath));
     }
 
     [Fact]
     public void CreatedQuizIsLoadedByPlay()
     {
-        Run("Столица?\nКиев\nМосква\nexit\n2\nexit\n", () => new Program.Viktorina().CreateQuiz(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "История.txt")));
+        Run("Столица?\nКиев\nМосква\nexit\nвторой\n2\nexit\n", () => new Program.Viktorina().CreateQuiz(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "История.txt")));
         var quiz = new Program.Viktorina();
         quiz.LoadQuiz(Program.Login.history);
         var question = quiz.Questions.Single();
@@ -130,7 +135,7 @@ public class QuizTests
     public void EditChangesOnlyWhatIsTyped()
     {
         File.WriteAllLines(Program.Login.biology, new[] { "Q1", "1) a +", "2) b", "Q2", "1) c", "2) d +" });
-        Run("2\nНовый\n\nX\n1\nexit\n", () => new Program.Viktorina().EditQuiz(Program.Login.biology));
+        Run("abc\n2\nНовый\n\nX\n1\n1\n\n\n\nz\nexit\n", () => new Program.Viktorina().EditQuiz(Program.Login.biology));
         var quiz = new Program.Viktorina();
         quiz.LoadQuiz(Program.Login.biology);
         Assert.Equal(new[] { "Q1", "Новый" }, quiz.Questions.Select(q => q.Text));
