@@ -33,8 +33,8 @@ Public Class Baja
     End Sub
 
     Private Sub bajas_Closed(sender As Object, e As EventArgs) Handles Me.Closed
-        ' Reloads the main list with active members, using this window's filter text.
-        Socios.DATASOCIOS.DataSource = buscar(FILTRAR.Text, "ACTIVO")
+        ' Reloads the main list with active members, using the main window's filter text.
+        Socios.DATASOCIOS.DataSource = buscar(Socios.FILTRAR1.Text, "ACTIVO")
         Socios.pintar()
     End Sub
 

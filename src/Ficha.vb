@@ -5,6 +5,7 @@ Public Class Ficha
         D.Clear()
         IZQ.Clear()
         OBSRV.Clear()
+        IDMOD.Clear()
     End Sub
     Private Sub Ficha_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try

@@ -87,6 +87,7 @@ Module Module1
 
         Catch ex As Exception
             MsgBox(ex.ToString)
+            qregistroUSU = ex.Message
         End Try
 
         Return qregistroUSU
@@ -102,6 +103,7 @@ Module Module1
             obtenidos.ExecuteNonQuery()
         Catch ex As Exception
             MsgBox(ex.ToString)
+            qregmodUSU = ex.Message
         End Try
         Return qregmodUSU
 
@@ -180,6 +182,7 @@ Module Module1
         While leer.Read
             combo.Items.Add(leer("forma de pago"))
         End While
+        leer.Close()
     End Sub
     'buscar conceptos y formas de pago
     Function buscarforma(ByVal busqueda As String) As DataTable
@@ -266,6 +269,7 @@ Module Module1
         Dim query As New DataTable()
 
         Try
+            conexion.Close()
             conexion.Open()
 
             Dim consulta As String = "SELECT * FROM pagos"
@@ -342,8 +346,8 @@ Module Module1
             patrones.Add("%/" & mes & "/" & año & "%")
             query.Append(" OR ")
         Next
-        ' Eliminar la última ocurrencia de ' OR '
-        query.Remove(query.Length - 4, 4)
+        ' Eliminar la última ocurrencia de ' OR '; sin meses no hay pagos que buscar
+        If meses.Count > 0 Then query.Remove(query.Length - 4, 4) Else query.Append("1=0")
         query.Append(")")
 
         Dim resultados As New DataTable
@@ -379,6 +383,7 @@ Module Module1
         While leer.Read
             verificar = True
         End While
+        leer.Close()
         Return verificar
     End Function
 
@@ -734,6 +739,7 @@ Module Module1
         While leer.Read
             verificar = True
         End While
+        leer.Close()
         Return verificar
     End Function
     Function buscarnombres(ByVal ID As Integer) As String

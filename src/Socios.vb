@@ -137,8 +137,10 @@ Public Class Socios
         DATASOCIOS.DataSource = buscar(FILTRAR1.Text, "ACTIVO")
         pintar()
         DATASOCIOS.ClearSelection()
-        DATASOCIOS.Rows(0).Cells(12).Selected = True
-        DATASOCIOS.Rows(0).Cells(13).Selected = True
+        If DATASOCIOS.Rows.Count > 0 Then
+            DATASOCIOS.Rows(0).Cells(12).Selected = True
+            DATASOCIOS.Rows(0).Cells(13).Selected = True
+        End If
     End Sub
 
     Private Sub FILTRAR1_TextChanged(sender As Object, e As EventArgs) Handles FILTRAR1.TextChanged
@@ -222,9 +224,11 @@ Public Class Socios
 
 
     Private Sub BOTMOD1_Click(sender As Object, e As EventArgs) Handles BOTMOD1.Click
-        If IDSOCMOD1.Text <> "" Then
+        If IDSOCMOD1.Text <> "" And NOMSOC1.Text <> "" Then
             actualizarsocio(CInt(IDSOCMOD1.Text), NOMSOC1.Text.ToUpper)
             DATASOCIOS.DataSource = buscar(FILTRAR1.Text, "ACTIVO")
+        ElseIf IDSOCMOD1.Text <> "" Then
+            MsgBox("Ingrese los datos en los campos requeridos", MsgBoxStyle.Critical)
         Else
             MsgBox("Seleccione un socio", MsgBoxStyle.Critical)
         End If
@@ -244,6 +248,8 @@ Public Class Socios
 
     Private Sub FICHAPERS_Click(sender As Object, e As EventArgs) Handles FICHAPERS.Click
         If IDSOCMOD1.Text <> "" Then
+            ' A sheet still open shows the member it was loaded with, so it is closed and loaded anew.
+            If Ficha.Visible Then Ficha.Close()
             Ficha.Label2.Text = IDSOCMOD1.Text
             Ficha.Show()
             Ficha.WindowState = FormWindowState.Normal

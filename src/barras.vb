@@ -9,12 +9,12 @@ Public Class barras
         writer.Format = BarcodeFormat.CODE_128
         Dim bitmap As Bitmap
         Try
-            ' The image is stretched to the picture box size. If encoding fails, the previous
-            ' image stays and is saved below.
+            ' The image is stretched to the picture box size. If encoding fails, nothing is saved.
             bitmap = New Bitmap(writer.Write(IDS.Text), PictureBox1.Width, PictureBox1.Height)
             PictureBox1.Image = bitmap
         Catch ex As Exception
             MsgBox(ex.Message)
+            Return
         End Try
 
         Try
@@ -50,8 +50,13 @@ Public Class barras
 
 
                     Try
-                        bitmap = New Bitmap(writer.Write(IDS.Text), PictureBox1.Width, PictureBox1.Height)
+                        ' The code's own bitmap and the picture it replaces are freed at once.
+                        Using codigo As Bitmap = writer.Write(IDS.Text)
+                            bitmap = New Bitmap(codigo, PictureBox1.Width, PictureBox1.Height)
+                        End Using
+                        Dim anterior As Image = PictureBox1.Image
                         PictureBox1.Image = bitmap
+                        If anterior IsNot Nothing Then anterior.Dispose()
                     Catch ex As Exception
                         ' A failure here shows a message and the loop moves on.
                         MsgBox(ex.Message)

@@ -14,6 +14,7 @@ Public Class SociosTests
         Assert.Equal("SOCIO DE PRUEBA", s.DATASOCIOS.Rows(0).Cells(13).Value)
         Assert.Equal(Color.Green, s.DATASOCIOS.Rows(0).Cells("Mes" & Today.Month).Style.BackColor)
         Assert.NotEqual(Color.Green, s.DATASOCIOS.Rows(0).Cells("Mes" & (Today.Month Mod 12 + 1)).Style.BackColor)
+        Assert.Equal(0, buscarPagosParaSociosYMeses(New List(Of Integer) From {1}, New List(Of Integer), CStr(Today.Year)).Rows.Count)
     End Sub
 
     <Fact>
@@ -91,6 +92,8 @@ Public Class SociosTests
         s.BOTMOD1.PerformClick()
         Assert.Equal("NUEVO NOMBRE", buscarnombres(1))
         Assert.Equal("NUEVO NOMBRE", s.DATASOCIOS.Rows(0).Cells(13).Value)
+        Assert.Equal({"Ingrese los datos en los campos requeridos"}, Mensajes(Sub() s.BOTMOD1.PerformClick()))
+        Assert.Equal("NUEVO NOMBRE", buscarnombres(1))
     End Sub
 
     <Fact>
@@ -134,5 +137,6 @@ Public Class SociosTests
         s.SUPRIMPRODUC.PerformClick()
         Assert.Equal({1}, buscarpag().Rows.Cast(Of DataRow).Select(Function(r) CInt(r("ID_Pagos"))))
         Assert.Equal("2", s.ID_PAGOS.Text)
+        Assert.Equal(1, obtenerPagosParaMes().Rows.Count)
     End Sub
 End Class

@@ -7,25 +7,30 @@ Public Class VentanasTests
     Public Sub BajaListaFiltraYReactivaYAlCerrarRecargaLaListaPrincipal()
         ingresarsocio(2, "ANA")
         ingresarsocio(3, "JUAN")
+        eliminarsocio(1, "DESACTIVO")
         eliminarsocio(2, "DESACTIVO")
         eliminarsocio(3, "DESACTIVO")
         Dim s = Forms.Socios
         s.Show()
+        Assert.Equal(0, s.DATASOCIOS.Rows.Count)
         s.BAJAS.PerformClick()
         Dim b = Forms.Baja
-        Assert.Equal(2, b.DATASELECCION.Rows.Count)
+        Assert.Equal(3, b.DATASELECCION.Rows.Count)
         b.FILTRAR.Text = "ana"
         Assert.Equal({"ANA"}, b.DATASELECCION.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(1).Value))
         DobleClick(b.DATASELECCION, 0)
         Disparar(b, "KeyDown", New KeyEventArgs(Keys.Enter))
         Assert.Equal(0, b.DATASELECCION.Rows.Count)
-        b.FILTRAR.Text = ""
+        b.FILTRAR.Text = "juan"
+        DobleClick(b.DATASELECCION, 0)
+        b.BOTSUPR.PerformClick()
         b.Close()
-        Assert.Equal({"SOCIO DE PRUEBA", "ANA"}, s.DATASOCIOS.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(13).Value))
+        Assert.Equal({"ANA", "JUAN"}, s.DATASOCIOS.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(13).Value))
     End Sub
 
     <Fact>
     Public Sub FichaAgregaModificaYEliminaTests()
+        ingresarsocio(2, "ANA")
         Dim s = SocioElegido()
         s.FICHAPERS.PerformClick()
         Dim f = Forms.Ficha
@@ -40,11 +45,16 @@ Public Class VentanasTests
         f.TEST.Text = "t9" : f.OBSRV.Text = ""
         f.Button1.PerformClick()
         Assert.Equal({"T9|D1|I1|-", "T2|D2|I2|nota"}, Fichas())
+        Assert.Equal({"Seleccione un test para eliminarlo"}, Mensajes(Sub() f.Button2.PerformClick()))
 
         Mensajes(Sub() DobleClick(f.DATAFICHA, 1), DialogResult.No)
         Assert.Equal("AGREGAR TEST", f.Button1.Text)
         f.Button2.PerformClick()
         Assert.Equal({"T9|D1|I1|-"}, Fichas())
+
+        DobleClick(s.DATASOCIOS, 1)
+        s.FICHAPERS.PerformClick()
+        Assert.Equal("ANA", Forms.Ficha.TextBox2.Text)
     End Sub
 
     <Fact>
@@ -90,8 +100,10 @@ Public Class VentanasTests
     Public Sub GeneraCodigosDeBarrasUnoYTodos()
         ingresarsocio(3, "JUAN")
         Dim carpeta = Application.StartupPath
-        Directory.CreateDirectory(Path.Combine(carpeta, "codigos"))
-        Directory.Delete(Path.Combine(carpeta, "codigos"), True)
+        For Each nombre In {"codigos", "Codigos unicos"}
+            Directory.CreateDirectory(Path.Combine(carpeta, nombre))
+            Directory.Delete(Path.Combine(carpeta, nombre), True)
+        Next
         Dim s = Forms.Socios
         s.Show()
         s.Button17.PerformClick()
@@ -99,6 +111,9 @@ Public Class VentanasTests
         Assert.Equal({"1 SOCIO DE PRUEBA", "3 JUAN"}, b.DataGridView1.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells("ID").Value & " " & r.Cells("Socio").Value))
         b.IDS.Text = "42" : b.SOC.Text = "PEDRO"
         b.Button1.PerformClick()
+        b.SOC.Text = "VACIO"
+        Mensajes(Sub() b.Button1.PerformClick())
+        Assert.False(File.Exists(Path.Combine(carpeta, "Codigos unicos", "VACIO.jpeg")))
         b.Button2.PerformClick()
         Dim lector As New ZXing.BarcodeReader
         Using imagen As New Bitmap(Path.Combine(carpeta, "Codigos unicos", "PEDRO.jpeg"))
