@@ -37,16 +37,14 @@ Module Module1
         DES.Key = DESkey
         DES.IV = DESiv
         Dim cryptTransform As System.Security.Cryptography.ICryptoTransform
-        Dim encrypted_byte_array() As Byte
+        Dim decrypted_byte_array() As Byte
 
         cryptTransform = DES.CreateDecryptor()
 
-        encrypted_byte_array = cryptTransform.TransformFinalBlock(input_byte_array,
+        decrypted_byte_array = cryptTransform.TransformFinalBlock(input_byte_array,
         0, input_byte_array.Length)
 
-        Dim holder As String = Encoding.UTF8.GetString(encrypted_byte_array)
-
-        Return holder
+        Return Encoding.UTF8.GetString(decrypted_byte_array)
 
     End Function
     Function Encriptar(ByVal Input As String) As String
@@ -456,10 +454,9 @@ Module Module1
         Try
             Dim sqlConsulta As String = "SELECT Max(ID_Pagos) FROM pagos"
             Dim sqlComando As New OleDbCommand(sqlConsulta, conexion)
-            Dim sqlAdaptador As New OleDbDataAdapter(sqlComando)
 
-            Dim valór As Integer = sqlComando.ExecuteScalar
-            Return valór
+            Dim valor As Integer = sqlComando.ExecuteScalar
+            Return valor
 
         Catch ex As Exception
 
@@ -469,10 +466,9 @@ Module Module1
         Try
             Dim sqlConsulta As String = "SELECT Max(Cuota) FROM pagos where [ID_Socio] = " & ID
             Dim sqlComando As New OleDbCommand(sqlConsulta, conexion)
-            Dim sqlAdaptador As New OleDbDataAdapter(sqlComando)
 
-            Dim valór As Integer = sqlComando.ExecuteScalar
-            Return valór
+            Dim valor As Integer = sqlComando.ExecuteScalar
+            Return valor
 
         Catch ex As Exception
 
@@ -482,9 +478,8 @@ Module Module1
         Try
             Dim sqlConsulta As String = "SELECT Last(Fecha) FROM pagos where [ID_Socio] = " & ID
             Dim sqlComando As New OleDbCommand(sqlConsulta, conexion)
-            Dim sqlAdaptador As New OleDbDataAdapter(sqlComando)
-            Dim valór As Date = sqlComando.ExecuteScalar
-            Return valór
+            Dim valor As Date = sqlComando.ExecuteScalar
+            Return valor
         Catch
         End Try
         Return "1/1/1899"
@@ -529,7 +524,6 @@ Module Module1
     Function BUSCARDEUDA(ByVal ID As Integer) As Integer
         Dim sqlConsulta As String = "SELECT [Deuda] from socios where [ID] = " & ID
         Dim sqlComando As New OleDbCommand(sqlConsulta, conexion)
-        Dim sqlAdaptador As New OleDbDataAdapter(sqlComando)
 
         Dim valor As Integer = sqlComando.ExecuteScalar
 
@@ -693,13 +687,11 @@ Module Module1
     Function MINID_socios() As Integer
         Dim sqlConsulta As String
         Dim sqlComando As OleDbCommand
-        Dim sqlAdaptador As OleDbDataAdapter
         Dim valor As Integer
         Try
 
             sqlConsulta = "SELECT MIN(ID) As ValorMinimo FROM socios"
             sqlComando = New OleDbCommand(sqlConsulta, conexion)
-            sqlAdaptador = New OleDbDataAdapter(sqlComando)
 
             valor = sqlComando.ExecuteScalar
 
@@ -713,13 +705,11 @@ Module Module1
     Function MAxID_socios() As Integer
         Dim sqlConsulta As String
         Dim sqlComando As OleDbCommand
-        Dim sqlAdaptador As OleDbDataAdapter
         Dim valor As Integer
         Try
 
             sqlConsulta = "SELECT Max(ID) As ValorMaximo FROM socios"
             sqlComando = New OleDbCommand(sqlConsulta, conexion)
-            sqlAdaptador = New OleDbDataAdapter(sqlComando)
 
             valor = sqlComando.ExecuteScalar
 
@@ -745,13 +735,11 @@ Module Module1
     Function buscarnombres(ByVal ID As Integer) As String
         Dim sqlConsulta As String
         Dim sqlComando As OleDbCommand
-        Dim sqlAdaptador As OleDbDataAdapter
         Dim valor As String
         Try
 
             sqlConsulta = "select Socio from socios where [ID] = " & ID
             sqlComando = New OleDbCommand(sqlConsulta, conexion)
-            sqlAdaptador = New OleDbDataAdapter(sqlComando)
 
 
             valor = sqlComando.ExecuteScalar

@@ -113,10 +113,6 @@ Public Class OleDbDataAdapter
         SelectCommand = New OleDbCommand(sql, conexion)
     End Sub
 
-    Public Sub New(ByVal comando As OleDbCommand)
-        SelectCommand = comando
-    End Sub
-
     Public Function Fill(ByVal tabla As DataTable) As Integer
         Using adaptador As New SqliteDataAdapter(SelectCommand.Preparar())
             Return adaptador.Fill(tabla)
