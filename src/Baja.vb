@@ -47,7 +47,7 @@ Public Class Baja
         End If
     End Sub
 
-    Private Sub ficha_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub Baja_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
 
         Select Case e.KeyData
 

@@ -233,7 +233,7 @@ Module Module1
 #End Region
 #Region "Funciones de Socios"
 
-    Function buscarcomprobarnom(ByVal ID As String) As DataTable
+    Function buscarcomprobarnom(ByVal Socio As String) As DataTable
         Try
             conexion.Close()
         Catch
@@ -241,7 +241,7 @@ Module Module1
         conexion.Open()
         Dim query As New DataTable
         adap = New OleDbDataAdapter("select * from socios where [Socio] = @Socio", conexion)
-        adap.SelectCommand.Parameters.AddWithValue("@Socio", If(ID, ""))
+        adap.SelectCommand.Parameters.AddWithValue("@Socio", If(Socio, ""))
         adap.Fill(query)
         Return query
 
@@ -722,7 +722,7 @@ Module Module1
 
     End Function
 
-    Function socioregistrdo(ByVal ID As Integer) As Boolean
+    Function socioregistrado(ByVal ID As Integer) As Boolean
         Dim verificar As Boolean = False
         comando = New OleDbCommand("Select * from socios where [ID] = " & ID, conexion)
         leer = comando.ExecuteReader

@@ -38,7 +38,7 @@ Public Class Socios
                 If mes >= 1 AndAlso mes <= 12 Then
                     Dim filaDataGrid As DataGridViewRow = DATASOCIOS.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(fila) CInt(fila.Cells("ID").Value) = idSocio)
                     If filaDataGrid IsNot Nothing Then
-                        ' Must match the Mes1..Mes12 column names added in Form1_Load.
+                        ' Must match the Mes1..Mes12 column names added in Socios_Load.
                         Dim columnName As String = "Mes" & mes
                         Dim celda As DataGridViewCell = filaDataGrid.Cells(columnName)
                         celda.Style.BackColor = Color.Green
@@ -91,7 +91,7 @@ Public Class Socios
         End If
     End Sub
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Socios_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         conexion.Close()
         DATASOCIOS.DataSource = buscar(FILTRAR1.Text, "ACTIVO")
         DATASOCIOS.Columns(0).Width = 80

@@ -42,7 +42,7 @@ Public Class barras
         Try
             For ind = min To max
 
-                If socioregistrdo(ind) = True Then
+                If socioregistrado(ind) = True Then
 
                     ' The barcode encodes the id as decimal text, e.g. 42 gives "42".
                     IDS.Text = ind
