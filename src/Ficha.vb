@@ -83,7 +83,7 @@ Public Class Ficha
             IDMOD.Text = DATAFICHA.Rows(fila).Cells(0).Value.ToString
 
 
-            Dim msg As String = MsgBox("Desea modificar el campo?", vbYesNo)
+            Dim msg As MsgBoxResult = MsgBox("Desea modificar el campo?", vbYesNo)
             If msg = vbYes Then
                 CheckBox1.Checked = True
                 Button1.Text = "MODIFICAR TEST"

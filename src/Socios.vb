@@ -271,7 +271,7 @@ Public Class Socios
         Dim fech As String
         ' CDate reads this dd/MM/yyyy text with the current culture, so the date survives only
         ' where that culture puts the day before the month.
-        fech = Format(FECHAPAGO.Value.ToString("dd/MM/yyyy"), "")
+        fech = FECHAPAGO.Value.ToString("dd/MM/yyyy")
         Dim nro As Integer
 
         ' ID_PAGOS is filled only by ID_SOCIO_TextChanged, so a member must have been picked by
