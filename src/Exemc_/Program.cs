@@ -73,7 +73,6 @@ namespace Exemc_
                     switch (menuIndex)
                     {
                         case 0:
-                            Viktorina viktorina = new Viktorina();
                             ViktorinMenu(userName);
                             break;
                         case 1:
@@ -83,7 +82,7 @@ namespace Exemc_
                         case 2:
                             Top top20 = new Top();
                             top20.Top20();
-                            int userPosition = top20.Plase(userName);
+                            int userPosition = top20.Place(userName);
                             if (userPosition != -1)
                             {
                                 Console.WriteLine($"Ваше место: {userPosition}");
@@ -180,9 +179,9 @@ namespace Exemc_
         public static void ChangeMenu(int userIndex)
         {
             Login login = new Login();
-            string[] password = { "Сменить пароль", "Сменить дату", "Назад" };
-            int passwordIndex = 0;
-            DrawMenu(password, passwordIndex);
+            string[] changeMenu = { "Сменить пароль", "Сменить дату", "Назад" };
+            int changeMenuIndex = 0;
+            DrawMenu(changeMenu, changeMenuIndex);
             while (true)
             {
                 var key = Console.ReadKey(true).Key;
@@ -190,7 +189,7 @@ namespace Exemc_
                 {
                     case ConsoleKey.Enter:
                         Console.Clear();
-                        switch (passwordIndex)
+                        switch (changeMenuIndex)
                         {
                             case 0:
                                 login.ChangePassword(userIndex);
@@ -203,14 +202,14 @@ namespace Exemc_
                         }
                         return;
                     case ConsoleKey.DownArrow:
-                        if (passwordIndex < password.Length - 1) passwordIndex++;
-                        else passwordIndex = 0;
-                        DrawMenu(password, passwordIndex);
+                        if (changeMenuIndex < changeMenu.Length - 1) changeMenuIndex++;
+                        else changeMenuIndex = 0;
+                        DrawMenu(changeMenu, changeMenuIndex);
                         break;
                     case ConsoleKey.UpArrow:
-                        if (passwordIndex > 0) passwordIndex--;
-                        else passwordIndex = password.Length - 1;
-                        DrawMenu(password, passwordIndex);
+                        if (changeMenuIndex > 0) changeMenuIndex--;
+                        else changeMenuIndex = changeMenu.Length - 1;
+                        DrawMenu(changeMenu, changeMenuIndex);
                         break;
                 }
             }
@@ -681,7 +680,7 @@ namespace Exemc_
                 }
             }
 
-            public int Plase(string userName)
+            public int Place(string userName)
             {
                 var lines = File.ReadAllLines(resultPath);
                 var allResults = lines.Select(res =>
@@ -780,7 +779,7 @@ namespace Exemc_
         
         public static void ViktorinAdminMenu()
         {
-            Viktorina viktotina = new Viktorina();
+            Viktorina viktorina = new Viktorina();
             string[] viktorinAdminMenu = { "Создать викторину", "Редактировать викторину", "Назад" };
             int viktorinAdminMenuIndex = 0;
 
@@ -806,7 +805,7 @@ namespace Exemc_
                                     {
                                         case ConsoleKey.Enter:
                                             Console.Clear();
-                                            viktotina.CreateQuiz(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, viktorinaslist[viktorinaslistindex] + ".txt"));
+                                            viktorina.CreateQuiz(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, viktorinaslist[viktorinaslistindex] + ".txt"));
                                             return;
                                         case ConsoleKey.DownArrow:
                                             if (viktorinaslistindex < viktorinaslist.Length - 1) viktorinaslistindex++;
@@ -832,7 +831,7 @@ namespace Exemc_
                                     {
                                         case ConsoleKey.Enter:
                                             Console.Clear();
-                                            viktotina.EditQuiz(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, EdViktorinaslist[EdViktorinaslistindex] + ".txt"));
+                                            viktorina.EditQuiz(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, EdViktorinaslist[EdViktorinaslistindex] + ".txt"));
                                             return;
                                         case ConsoleKey.DownArrow:
                                             if (EdViktorinaslistindex < EdViktorinaslist.Length - 1) EdViktorinaslistindex++;

@@ -100,8 +100,8 @@ public class QuizTests
         Assert.Equal(21, lines.Length);
         Assert.StartsWith("1) Пользователь: user24,", lines[1]);
         Assert.StartsWith("20) Пользователь: user5,", lines[20]);
-        Assert.Equal(3, top.Plase("user22"));
-        Assert.Equal(-1, top.Plase("nobody"));
+        Assert.Equal(3, top.Place("user22"));
+        Assert.Equal(-1, top.Place("nobody"));
     }
 
     [Fact]
